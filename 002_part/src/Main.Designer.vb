@@ -1,0 +1,52 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lPrompt As System.Windows.Forms.Label
+    Friend WithEvents cmsMore As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiLatest As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tt As System.Windows.Forms.ToolTip
+    Friend WithEvents lProgress As System.Windows.Forms.Label
+    Friend WithEvents pBanner As System.Windows.Forms.Panel
+    Friend WithEvents lEFN As System.Windows.Forms.Label
+    Friend WithEvents lFind As System.Windows.Forms.Label
+    Friend WithEvents pDrives As System.Windows.Forms.Panel
+    Friend WithEvents rbAll As System.Windows.Forms.RadioButton
+    Friend WithEvents rbExcept As System.Windows.Forms.RadioButton
+    Friend WithEvents cbCD As System.Windows.Forms.CheckBox
+    Friend WithEvents lDrives As System.Windows.Forms.Label
+    Friend WithEvents rbSpecify As System.Windows.Forms.RadioButton
+    Friend WithEvents lReset As System.Windows.Forms.Label
+    Friend WithEvents cbSystem As System.Windows.Forms.CheckBox
+    Friend WithEvents cbNetwork As System.Windows.Forms.CheckBox
+    Friend WithEvents tsmiSupport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lLogo As System.Windows.Forms.Label
+    Friend WithEvents lTypes As System.Windows.Forms.Label
+    Friend WithEvents pTypes As System.Windows.Forms.Panel
+    Friend WithEvents cbMOD As System.Windows.Forms.CheckBox
+    Friend WithEvents cbIFF As System.Windows.Forms.CheckBox
+    Friend WithEvents cbM4A As System.Windows.Forms.CheckBox
+    Friend WithEvents cbWAV As System.Windows.Forms.CheckBox
+    Friend WithEvents cbMP3 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbWMA As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAll As System.Windows.Forms.CheckBox
+    Friend WithEvents cbOthers As System.Windows.Forms.CheckBox
+    Friend WithEvents lCurrent As System.Windows.Forms.Label
+    Friend WithEvents lHelp As System.Windows.Forms.Label
+    Friend WithEvents lThemes As System.Windows.Forms.Label
+    Friend WithEvents lFB As System.Windows.Forms.Label
+    Friend WithEvents lTwitter As System.Windows.Forms.Label
+    Friend WithEvents lYTB As System.Windows.Forms.Label
+    Friend WithEvents lAbout As System.Windows.Forms.Label
+    Friend WithEvents lMore As System.Windows.Forms.Label
+    Friend WithEvents lHome As System.Windows.Forms.Label
+    Friend WithEvents tsmiAllDup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiZALVINIA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lLicense As System.Windows.Forms.Label
+    Friend WithEvents lVirtual As System.Windows.Forms.Label
+    Friend WithEvents lLicType As System.Windows.Forms.Label
+    Friend WithEvents cmsLicense As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiLBuy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLInput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLRetrieve As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbDrives As System.Windows.Forms.TextBox
+End Class
