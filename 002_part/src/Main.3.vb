@@ -142,7 +142,7 @@ Partial Public Class Main
                     Case Else
                         OpenRes(My.Settings.u_solution)
                 End Select
-            Case "tsmiTSS"
+            Case "tsmiZALVINIA"
                 Select Case My.Settings.lang
                     Case "de"
                         OpenRes(My.Settings.u_company_de)
