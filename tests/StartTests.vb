@@ -1,12 +1,33 @@
 Public Class StartTests
 
     <Fact>
-    Public Sub StartSavesFirstSettingsAndShowsEnglishWords()
+    Public Sub StartOpensInTheSavedLanguageThemeAndScope()
         Dim m = Main()
         Assert.StartsWith("|", Global.My.MySettings.Default.exclude)
-        Assert.Equal("Find Now", m.lFind.Text)
-        Assert.Equal("Where to search", m.lDrives.Text)
-        Assert.Equal("S", m.lFind.Tag)
+        With Global.My.MySettings.Default
+            .theme = "Gray" : .sel_res = "AE|SN" : .sel_types = "|MP3|Others|"
+        End With
+        Dim w As New Global.Main
+        w.tDS.Stop() : w.tLK.Stop() : w.tCU.Stop()
+        w.Show()
+        Global.My.MySettings.Default.Reload()
+        Assert.Equal("Find Now", w.lFind.Text)
+        Assert.Equal("Where to search", w.lDrives.Text)
+        Assert.Equal(Color.FromArgb(103, 103, 103).ToArgb, w.BackColor.ToArgb)
+        Assert.True(w.rbExcept.Checked AndAlso w.cbSystem.Checked AndAlso w.cbNetwork.Checked AndAlso Not w.cbCD.Checked)
+        Assert.True(w.cbMP3.Checked AndAlso w.cbOthers.Checked AndAlso Not w.cbWAV.Checked)
+        w.Hide()
+        Dim until As Date = Now.AddSeconds(5)
+        While Not m.lLicType.Visible AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Assert.Equal("Buy the full version", m.lLicType.Text)
+    End Sub
+
+    <Fact>
+    Public Sub BuiltAppMatchesTheSizeThatTDSChecks()
+        Dim kb As Integer = CInt(New FileInfo(Path.Combine(startPath, "App.exe")).Length / 1024)
+        Assert.InRange(kb, CInt(Main.tsmiVFS.Text) - 3, CInt(Main.tsmiVFS.Text) + 3)
     End Sub
 
 End Class

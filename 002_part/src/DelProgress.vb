@@ -3,6 +3,7 @@ Public Class DelProgress
     Private Sub DelProgress_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
         SetWords(Me)
+        bClose.Enabled = False
         BeginInvoke(New MethodInvoker(AddressOf DeleteChecked))
     End Sub
 
@@ -18,7 +19,6 @@ Public Class DelProgress
         Dim count As Integer = 0
         Dim freed As Long = 0
         Dim failed As String = String.Empty
-        bClose.Enabled = False
         For Each lvi As ListViewItem In items
             Dim tag As Dictionary(Of String, String) = lvi.Tag
             lDelFile.Text = tag("path")
