@@ -124,8 +124,8 @@ Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Runs act; each modal window it opens gets the next of answers: a button's text to click,
-    ''' or a Sub(f As Form); without one it is closed. Returns each window's words.
+    ''' Runs act; each modal window it opens gets the next of answers: a button's text to click
+    ''' (once it is enabled), or a Sub(f As Form); without one it is closed. Returns their words.
     ''' </summary>
     Public Function Modal(act As Action, ParamArray answers() As Object) As List(Of String)
         Dim seen As New List(Of String)
@@ -133,15 +133,28 @@ Module Helpers
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If Not f.Modal OrElse f.Tag Is seen Then Continue For
+                                   Dim a As Object = If(seen.Count < answers.Length, answers(seen.Count), Nothing)
+                                   Dim b As Control = Nothing
+                                   For Each c As Control In f.Controls
+                                       If TypeOf a Is String AndAlso TypeOf c Is Button AndAlso c.Text.Replace("&", "") = a Then b = c
+                                   Next
+                                   If b IsNot Nothing AndAlso Not b.Enabled Then Exit Sub
                                    f.Tag = seen
                                    Dim msg = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                    seen.Add(If(msg Is Nothing, f.Text, msg.GetValue(f)))
-                                   Dim a As Object = If(seen.Count <= answers.Length, answers(seen.Count - 1), Nothing)
-                                   If TypeOf a Is [Delegate] Then f.BeginInvoke(a, f) : Exit Sub
-                                   For Each c As Control In f.Controls
-                                       If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = a Then Click(c) : Exit Sub
-                                   Next
-                                   f.Close()
+                                   If TypeOf a Is [Delegate] Then
+                                       f.BeginInvoke(New Action(Sub()
+                                                                    Try
+                                                                        a.DynamicInvoke(f)
+                                                                    Catch ex As Exception
+                                                                        f.Close()
+                                                                    End Try
+                                                                End Sub))
+                                   ElseIf b IsNot Nothing Then
+                                       Click(b)
+                                   Else
+                                       f.Close()
+                                   End If
                                    Exit Sub
                                Next
                            End Sub
