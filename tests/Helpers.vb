@@ -18,7 +18,10 @@ Module Helpers
     Public Function Main() As Global.Main
         If Not _started Then
             _started = True
-            Global.My.MySettings.Default.Reset()
+            For Each p As Configuration.SettingsProperty In Global.My.MySettings.Default.Properties
+                Global.My.MySettings.Default(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType)
+            Next
+            Global.My.MySettings.Default.Save()
             ' The test host runs from the SDK's folder, not beside App.exe and its langs: the start
             ' stops at the words, which are then read from App.exe's folder.
             Try

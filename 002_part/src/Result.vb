@@ -22,15 +22,23 @@ Public Class Result
                 Next
             Next
             File.WriteAllLines(LastFile, lines)
-            Exit Sub
+        Else
+            loadFromMain = False
+            Text = GetWord("result_title")
+            tlv.Items.Clear()
+            lSScanned.Text = String.Empty : lSFound.Text = String.Empty : lSDone.Text = String.Empty
+            BeginInvoke(New MethodInvoker(AddressOf LoadLast))
         End If
+    End Sub
 
-        loadFromMain = False
-        Text = GetWord("result_title")
-        tlv.Items.Clear()
-        lSScanned.Text = String.Empty : lSFound.Text = String.Empty : lSDone.Text = String.Empty
+    ''' <summary>
+    ''' Reads the last result back into finalResult, without the files that no longer exist and
+    ''' the groups left with fewer than two, and lists it.
+    ''' </summary>
+    Private Sub LoadLast()
         If Not File.Exists(LastFile) Then
             MsgBox(GetWord("no_last_result"), MsgBoxStyle.Information)
+            Close()
             Exit Sub
         End If
         For Each l As String In File.ReadAllLines(LastFile)
