@@ -8,20 +8,20 @@ Imports System.Reflection
 ''' </summary>
 Module Helpers
 
-    Private _started As Boolean
+    Private Const Any As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
     Private _opened As String
 
     ''' <summary>
-    ''' The main window after the start, with tDS, tLK and tCU stopped (each would end the process).
+    ''' The main window after a first start, with tDS, tLK and tCU stopped (each ends the process).
     ''' An explorer first on PATH writes each address it is asked to open to a file.
     ''' </summary>
     Public Function Main() As Global.Main
-        If Not _started Then
-            _started = True
-            For Each p As Configuration.SettingsProperty In Global.My.MySettings.Default.Properties
-                Global.My.MySettings.Default(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType)
+        If _opened Is Nothing Then
+            Dim s = Settings()
+            For Each p As Configuration.SettingsProperty In s.Properties
+                s(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType)
             Next
-            Global.My.MySettings.Default.Save()
+            s.Save()
             ' The test host runs from the SDK's folder, not beside App.exe and its langs: the start
             ' stops at the words, which are then read from App.exe's folder.
             Try
@@ -29,27 +29,44 @@ Module Helpers
             Catch ex As IOException
             End Try
             startPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
-            xd.Load(startPath & "\langs\" & Global.My.MySettings.Default.lang & ".xml")
+            xd.Load(startPath & "\langs\en.xml")
             xeL = xd("LANG_TEXT")
             verifiedKey = True
             Dim bin As String = NewDir()
-            _opened = Path.Combine(bin, "opened")
-            File.WriteAllText(Path.Combine(bin, "explorer"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & _opened & vbLf)
+            _opened = bin & "/opened"
+            File.WriteAllText(bin & "/explorer", "#!/bin/sh" & vbLf & "echo ""$1"" >> " & _opened & vbLf)
             Shell("chmod +x " & bin & "/explorer", AppWinStyle.Hide, True)
             Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
-            Dim m As Global.Main = Global.My.MyProject.Forms.Main
-            m.tDS.Stop() : m.tLK.Stop() : m.tCU.Stop()
-            m.Show()
+            Forms.Main.Show()
         End If
-        Return Global.My.MyProject.Forms.Main
-    End Function
-
-    Public Function Forms() As Global.My.MyProject.MyForms
-        Return Global.My.MyProject.Forms
+        Return Forms.Main
     End Function
 
     ''' <summary>
-    ''' Searches dir (files and folders) for the types checked; returns the modal windows' words.
+    ''' The program's default form instances; a Main made here has its timers stopped.
+    ''' </summary>
+    Public Function Forms() As Global.My.MyProject.MyForms
+        Dim m = Global.My.MyProject.Forms.Main
+        m.tDS.Stop() : m.tLK.Stop() : m.tCU.Stop()
+        Return Global.My.MyProject.Forms
+    End Function
+
+    Public Function Settings() As Global.My.MySettings
+        Return Global.My.MySettings.Default
+    End Function
+
+    ''' <summary>
+    ''' A second main window, shown as at a start from the saved settings, then hidden.
+    ''' </summary>
+    Public Function Restarted() As Global.Main
+        Dim w As New Global.Main
+        w.tDS.Stop() : w.tLK.Stop() : w.tCU.Stop()
+        w.Show() : w.Hide()
+        Return w
+    End Function
+
+    ''' <summary>
+    ''' Searches dir (as files and folders) for the types checked; returns the modal windows' words.
     ''' </summary>
     Public Function FindIn(dir As String, ParamArray answers() As Object) As List(Of String)
         Main.lbFF.Items.Clear()
@@ -59,21 +76,14 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' The paths of the rows of Result, those the smart selection left unchecked marked "+".
+    ''' The paths of the rows of Result, those left unchecked marked "+".
     ''' </summary>
     Public Function Rows() As List(Of String)
-        Dim r As New List(Of String)
-        For Each i As ListViewItem In Forms.Result.tlv.Items
-            r.Add(If(i.Checked, "", "+") & i.Name)
-        Next
-        Return r
+        Return Forms.Result.tlv.Items.Cast(Of ListViewItem).Select(Function(i) If(i.Checked, "", "+") & i.Name).ToList
     End Function
 
-    ''' <summary>
-    ''' Calls obj's private method name.
-    ''' </summary>
     Public Function Run(obj As Object, name As String, ParamArray args() As Object) As Object
-        Return obj.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(obj, args)
+        Return obj.GetType.GetMethod(name, Any).Invoke(obj, args)
     End Function
 
     Public Sub Press(k As Keys)
@@ -81,9 +91,7 @@ Module Helpers
     End Sub
 
     Public Function NewDir() As String
-        Dim d As String = Path.Combine(Path.GetTempPath(), "dmfp_" & Guid.NewGuid.ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(d)
-        Return d
+        Return Directory.CreateDirectory(Path.GetTempPath() & "dmfp_" & Guid.NewGuid.ToString("N").Substring(0, 8)).FullName
     End Function
 
     ''' <summary>
@@ -97,7 +105,7 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' The address the last OpenRes handed to explorer.
+    ''' The address that explorer was last asked to open.
     ''' </summary>
     Public Function Opened() As String
         Dim until As Date = Now.AddSeconds(5)
@@ -105,24 +113,20 @@ Module Helpers
             Threading.Thread.Sleep(50)
         End While
         Threading.Thread.Sleep(100)
-        Dim a As String = File.ReadAllText(_opened).Trim
+        Opened = File.ReadAllText(_opened).Trim
         File.Delete(_opened)
-        Return a
     End Function
 
     ''' <summary>
-    ''' Clicks c as a user does: its Click event (and a menu item's ItemClicked).
+    ''' Clicks c as a user does: its Click, a menu item's ItemClicked or DropDownItemClicked.
     ''' </summary>
     Public Sub Click(c As Object)
-        If TypeOf c Is ToolStripItem Then
-            Dim e As New ToolStripItemClickedEventArgs(c)
-            If TypeOf c.OwnerItem Is ToolStripDropDownItem Then
-                GetType(ToolStripDropDownItem).GetMethod("OnDropDownItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.OwnerItem, {e})
-            Else
-                GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.Owner, {e})
-            End If
+        If TypeOf c Is Control Then
+            GetType(Control).GetMethod("OnClick", Any).Invoke(c, {EventArgs.Empty})
+        ElseIf TypeOf c.OwnerItem Is ToolStripDropDownItem Then
+            GetType(ToolStripDropDownItem).GetMethod("OnDropDownItemClicked", Any).Invoke(c.OwnerItem, {New ToolStripItemClickedEventArgs(c)})
         Else
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+            GetType(ToolStrip).GetMethod("OnItemClicked", Any).Invoke(c.Owner, {New ToolStripItemClickedEventArgs(c)})
         End If
     End Sub
 
@@ -133,34 +137,7 @@ Module Helpers
     Public Function Modal(act As Action, ParamArray answers() As Object) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If Not f.Modal OrElse f.Tag Is seen Then Continue For
-                                   Dim a As Object = If(seen.Count < answers.Length, answers(seen.Count), Nothing)
-                                   Dim b As Control = Nothing
-                                   For Each c As Control In f.Controls
-                                       If TypeOf a Is String AndAlso TypeOf c Is Button AndAlso c.Text.Replace("&", "") = a Then b = c
-                                   Next
-                                   If b IsNot Nothing AndAlso Not b.Enabled Then Exit Sub
-                                   f.Tag = seen
-                                   Dim msg = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   seen.Add(If(msg Is Nothing, f.Text, msg.GetValue(f)))
-                                   If TypeOf a Is [Delegate] Then
-                                       f.BeginInvoke(New Action(Sub()
-                                                                    Try
-                                                                        a.DynamicInvoke(f)
-                                                                    Catch ex As Exception
-                                                                        f.Close()
-                                                                    End Try
-                                                                End Sub))
-                                   ElseIf b IsNot Nothing Then
-                                       Click(b)
-                                   Else
-                                       f.Close()
-                                   End If
-                                   Exit Sub
-                               Next
-                           End Sub
+        AddHandler t.Tick, Sub() Answer(seen, answers)
         t.Start()
         Try
             act()
@@ -169,5 +146,29 @@ Module Helpers
         End Try
         Return seen
     End Function
+
+    Private Sub Answer(seen As List(Of String), answers() As Object)
+        Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.Modal AndAlso o.Tag IsNot seen)
+        If f Is Nothing Then Exit Sub
+        Dim a As Object = If(seen.Count < answers.Length, answers(seen.Count), Nothing)
+        Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(c) TypeOf a Is String AndAlso c.Text.Replace("&", "") = a)
+        If b IsNot Nothing AndAlso Not b.Enabled Then Exit Sub
+        f.Tag = seen
+        Dim msg = f.GetType.GetField("msgbox_text", Any)
+        seen.Add(If(msg Is Nothing, f.Text, msg.GetValue(f)))
+        If TypeOf a Is [Delegate] Then
+            f.BeginInvoke(New Action(Sub()
+                                         Try
+                                             a.DynamicInvoke(f)
+                                         Catch ex As Exception
+                                             f.Close()
+                                         End Try
+                                     End Sub))
+        ElseIf b IsNot Nothing Then
+            Click(b)
+        Else
+            f.Close()
+        End If
+    End Sub
 
 End Module

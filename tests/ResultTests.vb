@@ -74,7 +74,7 @@ Public Class ResultTests
                                        Click(CType(f, Global.Options).bOK)
                                    End Sub)
         FindIn(d)
-        Global.My.MySettings.Default.created = "L"
+        Settings.created = "L"
         Assert.Contains("+" & old, Rows)
     End Sub
 

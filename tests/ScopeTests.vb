@@ -6,7 +6,7 @@ Public Class ScopeTests
         Dim d = NewDir()
         Shell("mount -t tmpfs /dev/dmfp " & d, AppWinStyle.Hide, True)
         Put(d, "a.mp3", "same") : Put(d, "b.mp3", "same")
-        Dim s = Global.My.MySettings.Default
+        Dim s = Settings()
         Dim ex As String = s.exclude
         s.exclude = "|"
         For Each drv As DriveInfo In DriveInfo.GetDrives()
@@ -92,14 +92,11 @@ Public Class ScopeTests
         m.lbFF.Items.Clear() : m.lbFF.Items.Add(d) : m.rbFF.Checked = True
         Click(m.cbAll) : Click(m.cbAll) : Click(m.cbMP3) : Click(m.cbOthers)
         Run(m, "SaveScanScope")
-        Assert.Equal("OF|" & d, Global.My.MySettings.Default.sel_res)
-        Assert.Equal("|MP3|Others|", Global.My.MySettings.Default.sel_types)
-        Dim w As New Global.Main
-        w.tDS.Stop() : w.tLK.Stop() : w.tCU.Stop()
-        w.Show()
+        Assert.Equal("OF|" & d, Settings.sel_res)
+        Assert.Equal("|MP3|Others|", Settings.sel_types)
+        Dim w = Restarted()
         Assert.True(w.rbFF.Checked AndAlso w.cbMP3.Checked AndAlso w.cbOthers.Checked AndAlso Not w.cbWAV.Checked)
         Assert.Equal({d}, w.lbFF.Items.Cast(Of String))
-        w.Hide()
         Click(m.lReset)
     End Sub
 

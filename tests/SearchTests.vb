@@ -80,7 +80,7 @@ Public Class SearchTests
                                                    Click(t.bAdd) : Click(t.bOK)
                                                End Sub, "OK")
         Assert.Equal({"Types manager...", "Enter a name and at least one extension."}, seen)
-        Assert.EndsWith("|XYZ::xyz", Global.My.MySettings.Default.types)
+        Assert.EndsWith("|XYZ::xyz", Settings.types)
         Click(m.cbAll) : Click(m.cbAll) : Click(m.cbOthers)
         FindIn(d)
         Assert.Equal({d & "/a.xyz", "+" & d & "/b.xyz"}, Rows())

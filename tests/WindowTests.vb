@@ -1,6 +1,6 @@
 Public Class WindowTests
 
-    Private ReadOnly s As Global.My.MySettings = Global.My.MySettings.Default
+    Private ReadOnly s As Global.My.MySettings = Settings()
 
     Private Sub Opens(c As Object, page As String)
         Click(c)
@@ -29,13 +29,23 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub LanguageMenuOffersTheLanguagesAndTranslation()
+    Public Sub EveryLanguageHasTheWordsOfEnglishAndAChoiceSwitches()
         Dim m = Main()
+        Dim keys = Function(f As String) Xml.Linq.XElement.Load(f).Elements.Select(Function(e) e.Name.LocalName & "=" & (e.@text > ""))
+        Dim langs = Directory.GetFiles(startPath & "/langs")
+        Assert.Equal(12, langs.Length)
+        For Each f In langs
+            Assert.Equal(keys(startPath & "/langs/en.xml"), keys(f))
+        Next
         Click(m.lLang)
-        Assert.True(m.cmsLangs.Visible)
-        Assert.True(CType(m.cmsLangs.Items(1), ToolStripMenuItem).Checked)
+        Click(m.cmsLangs.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Deutsch"))
+        Assert.Equal("Jetzt suchen", m.lFind.Text)
+        Assert.Equal("Wo suchen", m.lDrives.Text)
         Click(m.cmsLangs.Items(m.cmsLangs.Items.Count - 1))
         Assert.Equal("https://www.example.com/translate", Opened())
+        Click(m.cmsLangs.Items(1))
+        Assert.Equal("Find Now", m.lFind.Text)
+        Assert.True(CType(m.cmsLangs.Items(1), ToolStripMenuItem).Checked)
     End Sub
 
     <Fact>

@@ -475,7 +475,7 @@ Partial Class Main
         Me.llTypesManager.AutoSize = True
         Me.llTypesManager.Location = New Point(150, 352)
         Me.llTypesManager.Name = "llTypesManager"
-        Me.lReset.AccessibleDescription = "reset_all"
+        Me.lReset.AccessibleDescription = "reset"
         Me.lReset.BorderStyle = BorderStyle.FixedSingle
         Me.lReset.Cursor = Cursors.Hand
         Me.lReset.ForeColor = Color.White

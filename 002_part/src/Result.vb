@@ -24,7 +24,7 @@ Public Class Result
             File.WriteAllLines(LastFile, lines)
         Else
             loadFromMain = False
-            Text = GetWord("result_title")
+            Text = GetWord("load_result")
             tlv.Items.Clear()
             lSScanned.Text = String.Empty : lSFound.Text = String.Empty : lSDone.Text = String.Empty
             BeginInvoke(New MethodInvoker(AddressOf LoadLast))

@@ -27,13 +27,13 @@ Partial Class Types
         Me.lvTypes.Name = "lvTypes"
         Me.lvTypes.Size = New Size(456, 220)
         Me.lvTypes.View = View.Details
-        Me.chTName.Tag = "type_name"
+        Me.chTName.Tag = "col_name"
         Me.chTName.Width = 80
         Me.chTDesc.Tag = "type_desc"
         Me.chTDesc.Width = 200
         Me.chTExts.Tag = "type_exts"
         Me.chTExts.Width = 150
-        Me.lTName.AccessibleDescription = "type_name"
+        Me.lTName.AccessibleDescription = "col_name"
         Me.lTName.AutoSize = True
         Me.lTName.Location = New Point(12, 240)
         Me.lTName.Name = "lTName"
