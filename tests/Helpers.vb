@@ -66,9 +66,10 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Searches dir (as files and folders) for the types checked; returns the modal windows' words.
+    ''' Searches dir (as files and folders) for the 13 default types; returns the modal windows' words.
     ''' </summary>
     Public Function FindIn(dir As String, ParamArray answers() As Object) As List(Of String)
+        Click(Main.llResetTypes)
         Main.lbFF.Items.Clear()
         Main.lbFF.Items.Add(dir)
         Main.rbFF.Checked = True

@@ -65,7 +65,7 @@ Public Class ResultTests
         Dim m = Main()
         Dim d = NewDir()
         Dim old = Put(d, "old.mp3", "same")
-        Threading.Thread.Sleep(1100)
+        File.SetLastWriteTime(old, #1/1/2020#)
         Dim young = Put(d, "new.mp3", "same")
         FindIn(d)
         Assert.Contains("+" & young, Rows)

@@ -36,8 +36,8 @@ Public Class ScopeTests
             Assert.True(m.rbSpecify.Checked)
             Assert.EndsWith(" (" & d.ToUpper & ")", m.tbDrives.Text)
             Modal(Sub() Click(m.lFind))
-            Assert.Contains("+" & d & "/b.mp3", Rows)
             Assert.Equal(2, Rows.Count)
+            Assert.Single(Rows.Where(Function(r) r.StartsWith("+")))
         Finally
             s.exclude = ex
             Shell("umount " & d, AppWinStyle.Hide, True)

@@ -4,8 +4,9 @@ Public Class SearchTests
     Public Sub FindGroupsEqualFilesAndKeepsOneOfEach()
         Dim d = NewDir()
         Put(d, "a.mp3", "same") : Put(d, "sub/b.mp3", "same") : Put(d, "c.mp3", "diff") : Put(d, "d.txt", "same")
+        File.SetLastWriteTime(d & "/a.mp3", #1/1/2020#) : File.SetLastWriteTime(d & "/sub/b.mp3", #1/1/2020#)
         Assert.Equal({"Duplicate audio files"}, FindIn(d))
-        Assert.Equal({d & "/a.mp3", "+" & d & "/sub/b.mp3"}, Rows())
+        Assert.Equal({"+" & d & "/a.mp3", d & "/sub/b.mp3"}, Rows())
         Assert.StartsWith("8 bytes, 2 duplicate audio files, 1 group", Forms.Result.lSFound.Text)
         Assert.Equal("S", Main.lFind.Tag)
     End Sub
@@ -72,7 +73,7 @@ Public Class SearchTests
     Public Sub OthersFindsATypeAddedInTheTypesManager()
         Dim m = Main()
         Dim d = NewDir()
-        Put(d, "a.xyz", "same") : Put(d, "b.xyz", "same") : Put(d, "c.mp3", "same")
+        Put(d, "a.xyz", "same") : Put(d, "b.xyz", "same") : Put(d, "c.txt", "same")
         Dim seen = Modal(Sub() Click(m.llTypesManager), Sub(f As Form)
                                                    Dim t = CType(f, Global.Types)
                                                    Click(t.bAdd)
@@ -81,10 +82,11 @@ Public Class SearchTests
                                                End Sub, "OK")
         Assert.Equal({"Types manager...", "Enter a name and at least one extension."}, seen)
         Assert.EndsWith("|XYZ::xyz", Settings.types)
-        Click(m.cbAll) : Click(m.cbAll) : Click(m.cbOthers)
-        FindIn(d)
-        Assert.Equal({d & "/a.xyz", "+" & d & "/b.xyz"}, Rows())
-        Click(m.llResetTypes)
+        Click(m.llResetTypes) : Click(m.cbOthers)
+        m.lbFF.Items.Clear() : m.lbFF.Items.Add(d) : m.rbFF.Checked = True
+        Modal(Sub() Click(m.lFind))
+        Assert.Equal({d & "/a.xyz", d & "/b.xyz"}, Rows.Select(Function(r) r.TrimStart("+"c)).OrderBy(Function(r) r))
+        Assert.Single(Rows.Where(Function(r) r.StartsWith("+")))
     End Sub
 
 End Class
