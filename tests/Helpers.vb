@@ -37,17 +37,17 @@ Module Helpers
             File.WriteAllText(bin & "/explorer", "#!/bin/sh" & vbLf & "echo ""$1"" >> " & _opened & vbLf)
             Shell("chmod +x " & bin & "/explorer", AppWinStyle.Hide, True)
             Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
-            Forms.Main.Show()
+            Dim m = Global.My.MyProject.Forms.Main
+            m.tDS.Stop() : m.tLK.Stop() : m.tCU.Stop()
+            m.Show()
         End If
         Return Forms.Main
     End Function
 
     ''' <summary>
-    ''' The program's default form instances; a Main made here has its timers stopped.
+    ''' The program's default form instances.
     ''' </summary>
     Public Function Forms() As Global.My.MyProject.MyForms
-        Dim m = Global.My.MyProject.Forms.Main
-        m.tDS.Stop() : m.tLK.Stop() : m.tCU.Stop()
         Return Global.My.MyProject.Forms
     End Function
 
