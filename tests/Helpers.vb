@@ -92,7 +92,7 @@ Module Helpers
     End Sub
 
     Public Function NewDir() As String
-        Return Directory.CreateDirectory(Path.GetTempPath() & "dmfp_" & Guid.NewGuid.ToString("N").Substring(0, 8)).FullName
+        Return Directory.CreateDirectory(Path.GetTempPath() & "dupes_" & Guid.NewGuid.ToString("N").Substring(0, 8)).FullName
     End Function
 
     ''' <summary>

@@ -4,7 +4,7 @@ Public Class ScopeTests
     Public Sub DrivesAllAllButAndChosenAreSearched()
         Dim m = Main()
         Dim d = NewDir()
-        Shell("mount -t tmpfs /dev/dmfp " & d, AppWinStyle.Hide, True)
+        Shell("mount -t tmpfs /dev/dupes " & d, AppWinStyle.Hide, True)
         Put(d, "a.mp3", "same") : Put(d, "b.mp3", "same")
         Dim s = Settings()
         Dim ex As String = s.exclude

@@ -41,6 +41,8 @@ Public Class WindowTests
         Click(m.cmsLangs.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Deutsch"))
         Assert.Equal("Jetzt suchen", m.lFind.Text)
         Assert.Equal("Wo suchen", m.lDrives.Text)
+        Assert.Equal("Nach Updates suchen", m.tsmiLatest.Text)
+        Assert.Equal(theme("main"), m.tsmiLatest.BackColor)
         Click(m.cmsLangs.Items(m.cmsLangs.Items.Count - 1))
         Assert.Equal("https://www.example.com/translate", Opened())
         Click(m.cmsLangs.Items(1))
@@ -117,7 +119,7 @@ Public Class WindowTests
         Assert.Equal({"Types manager..."}, Modal(Sub() Click(m.llTypesManager)))
         Assert.Equal({"About"}, Modal(Sub() Click(m.lAbout)))
         Assert.Equal("Trial version", Forms.About.lLicenseType.Text)
-        Assert.StartsWith("Duplicate MP3 Finder Plus v17.2", Forms.About.lName.Text)
+        Assert.StartsWith(EFN & " v" & MAIN_VER, Forms.About.lName.Text)
     End Sub
 
 End Class

@@ -148,6 +148,7 @@ Partial Class Main
         Me.tsmiCust = New ToolStripMenuItem()
         Me.tsmiEdit = New ToolStripMenuItem()
         Me.cmsLangs = New ContextMenuStrip(Me.components)
+        For Each cms As ContextMenuStrip In {Me.cmsLicense, Me.cmsMore, Me.cmsThemes, Me.cmsLangs} : Me.components.Add(cms) : Next
         Me.tBg = New Timer(Me.components)
         Me.tDS = New Timer(Me.components)
         Me.tLK = New Timer(Me.components)
