@@ -5,7 +5,9 @@ Public Class SearchTests
         Dim d = NewDir()
         Put(d, "a.mp3", "same") : Put(d, "sub/b.mp3", "same") : Put(d, "c.mp3", "diff") : Put(d, "d.txt", "same")
         File.SetLastWriteTime(d & "/a.mp3", #1/1/2020#) : File.SetLastWriteTime(d & "/sub/b.mp3", #1/1/2020#)
-        Assert.Equal({"Duplicate audio files"}, FindIn(d))
+        Using New FileStream(Put(d, "sub/e.mp3", "lock"), FileMode.Open, FileAccess.Write, FileShare.None)
+            Assert.Equal({"Duplicate audio files"}, FindIn(d))
+        End Using
         Assert.Equal({"+" & d & "/a.mp3", d & "/sub/b.mp3"}, Rows())
         Assert.StartsWith("8 bytes, 2 duplicate audio files, 1 group", Forms.Result.lSFound.Text)
         Assert.Equal("S", Main.lFind.Tag)

@@ -359,9 +359,9 @@ Partial Public Class Main
         cbSystem.Checked = True
         cbCD.Checked = True
         cbNetwork.Checked = True
-        ' If cbAll is already False, nothing is cleared here; the boxes are then set one by one.
-        ' If cbOthers was checked, checking cbFLAC briefly completes all 14 boxes, which sets
-        ' cbAll to True before cbOthers is cleared.
+        ' As in llResetTypes, setting True first makes the False assignment clear every box, so
+        ' the all-checked state is never reached and cbAll stays False.
+        cbAll.Checked = True
         cbAll.Checked = False
         cbMP3.Checked = True
         cbWMA.Checked = True

@@ -285,7 +285,10 @@ next1:
                         '---duplicated Titles
 
                         Dim fso As New FileSystemObject
+                        ' A file gone since comparing is left out, not shown with another file's details.
+                        myFile = Nothing
                         myFile = fso.GetFile(p)
+                        If myFile Is Nothing Then Continue For
 
                         If My.Settings.smart Then
                             '---smart select duplicates

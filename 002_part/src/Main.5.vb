@@ -182,12 +182,12 @@ Partial Public Class Main
         cbSystem.Checked = True : cbCD.Checked = True : cbNetwork.Checked = True
       ElseIf .sel_res = "A" Then
         rbAll.Checked = True
-      ElseIf .sel_res.Contains("AE|") Then
+      ElseIf .sel_res.StartsWith("AE|") Then
         rbExcept.Checked = True
         cbSystem.Checked = .sel_res.Contains("S")
         cbCD.Checked = .sel_res.Contains("C")
         cbNetwork.Checked = .sel_res.Contains("N")
-      ElseIf .sel_res.Contains("OD|") Then
+      ElseIf .sel_res.StartsWith("OD|") Then
         rbSpecify.Checked = True
         tbDrives.Text = String.Empty
         selectedDrives.Clear()

@@ -96,7 +96,7 @@ Module SelfService
 
         End If
 
-        Dim allExc() As String = My.Settings.exclude.ToLower.Split("|")
+        Dim allExc() As String = My.Settings.exclude.ToLower.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
 
         For Each item As String In allExc
 
@@ -282,7 +282,7 @@ L1:
 
         If f Is Nothing Then Exit Sub
 
-        Dim allExc() As String = My.Settings.exclude.ToLower.Split("|")
+        Dim allExc() As String = My.Settings.exclude.ToLower.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
 
         For Each item As String In allExc
 
@@ -451,9 +451,10 @@ L1:
 
         For Each pFile As String In kvpFiles.Value
 
-            ' Files removed since the scan are skipped rather than failing the group.
+            ' Files removed since the scan or unreadable are skipped rather than failing the group.
             If FileIO.FileSystem.FileExists(pFile) Then
 
+                Err.Clear()
                 ' FileShare.Read lets other programs keep reading the file while it is hashed.
                 Dim fstrm As New FileStream(pFile, FileMode.Open, FileAccess.Read, FileShare.Read, 8192)
 
@@ -461,6 +462,7 @@ L1:
                 buffer = hash.Hash
 
                 fstrm.Close() : byteBuilder = New StringBuilder
+                If Err.Number <> 0 Then Continue For
 
                 For Each b As Byte In buffer
 
