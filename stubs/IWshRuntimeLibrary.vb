@@ -1,5 +1,5 @@
 ' Stand-in for Windows Script Host's FileSystemObject (IWshRuntimeLibrary), compiled into App:
-' only the members that Main.4.vb and Main.5.vb call, doing the work with System.IO.
+' only the members that the program calls, doing the work with System.IO.
 Imports System.IO
 
 Namespace IWshRuntimeLibrary
