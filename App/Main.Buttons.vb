@@ -206,8 +206,8 @@ Partial Public Class Main
         LoadScanScope()
         SetTheme()
         HideShowButtons()
-        Me.Text = "Duplicate MP3 Finder Plus"
-        lEFN.Text = "Duplicate MP3 Finder Plus v17.2"
+        Me.Text = EFN
+        lEFN.Text = EFN & " v" & MAIN_VER
         ' This puts the form at 38.2% of the spare working-area space, not at the centre. Example:
         ' a width of 1920 and a form of 800 give 1120 * 0.382 = 427.84, stored as Left = 428.
         Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) * 0.382
@@ -258,7 +258,7 @@ Partial Public Class Main
                 ' An empty list is cleared without asking. Any answer other than Yes keeps the
                 ' items.
                 If lbFF.Items.Count > 0 Then
-                    If MsgBox(GetWord("ask_remove_all"), MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel) <> MsgBoxResult.Yes Then Exit Sub
+                    If MsgBox(GetWord("ask_remove_all"), MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
                 End If
                 lbFF.Items.Clear()
             Case "lOpt"

@@ -531,29 +531,29 @@ next1:
 
         cmsLangs.Visible = False
         Select Case e.ClickedItem.Text
-            Case "English"
+            Case EN
                 My.Settings.lang = "en"
-            Case "Español (Colombia)"
+            Case ES_CO
                 My.Settings.lang = "es_co"
-            Case "Italiano"
+            Case IT
                 My.Settings.lang = "it"
-            Case "Polski"
+            Case PL
                 My.Settings.lang = "pl"
-            Case "Nederlands"
+            Case NL
                 My.Settings.lang = "nl"
-            Case "Français"
+            Case FR
                 My.Settings.lang = "fr"
-            Case "Deutsch"
+            Case DE
                 My.Settings.lang = "de"
-            Case "Slovenščina"
+            Case SL
                 My.Settings.lang = "sl"
-            Case "Русский"
+            Case RU
                 My.Settings.lang = "ru"
-            Case "Português (Brasil)"
+            Case PT_BR
                 My.Settings.lang = "pt_br"
-            Case "简体中文"
+            Case SC
                 My.Settings.lang = "sc"
-            Case "繁體中文"
+            Case TC
                 My.Settings.lang = "tc"
             ' This entry is matched against the text in the current language and opens a resource
             ' without changing the language, so no reload follows.

@@ -84,35 +84,35 @@ Partial Public Class Main
     tsmiEdit.Text = GetWord(tsmiEdit.AccessibleDescription)
 
     '5, Adjust
-    cbCD.Left = cbSystem.Left + cbSystem.Width + 9
-    cbNetwork.Left = cbCD.Left + cbCD.Width + 9
+    cbCD.Left = cbSystem.Left + cbSystem.Width + BS
+    cbNetwork.Left = cbCD.Left + cbCD.Width + BS
 
     ' These links are right-aligned to the right edge of tbDrives.
     llSelDrives.Left = tbDrives.Left + tbDrives.Width - llSelDrives.Width
     llSelFF.Left = llSelDrives.Left
-    llClsFF.Left = llSelFF.Left - 9 - llClsFF.Width
+    llClsFF.Left = llSelFF.Left - BS - llClsFF.Width
 
-    llTypesManager.Left = pTypes.Width - 9 - llTypesManager.Width
+    llTypesManager.Left = pTypes.Width - BS - llTypesManager.Width
 
-    llResetRes.Left = lDrives.Left + lDrives.Width - 9 - llResetRes.Width
-    llResetTypes.Left = lTypes.Left + lTypes.Width - 9 - llResetTypes.Width
+    llResetRes.Left = lDrives.Left + lDrives.Width - BS - llResetRes.Width
+    llResetTypes.Left = lTypes.Left + lTypes.Width - BS - llResetTypes.Width
 
     '6, Build language menu
     With cmsLangs
       ' Cleared first so that calling this again does not add the entries twice.
       .Items.Clear()
-      .Items.Add("Deutsch")
-      .Items.Add("English")
-      .Items.Add("Español (Colombia)")
-      .Items.Add("Français")
-      .Items.Add("Italiano")
-      .Items.Add("Nederlands")
-      .Items.Add("Polski")
-      .Items.Add("Português (Brasil)")
-      .Items.Add("Slovenščina")
-      .Items.Add("Русский")
-      .Items.Add("简体中文")
-      .Items.Add("繁體中文")
+      .Items.Add(DE)
+      .Items.Add(EN)
+      .Items.Add(ES_CO)
+      .Items.Add(FR)
+      .Items.Add(IT)
+      .Items.Add(NL)
+      .Items.Add(PL)
+      .Items.Add(PT_BR)
+      .Items.Add(SL)
+      .Items.Add(RU)
+      .Items.Add(SC)
+      .Items.Add(TC)
       ' "-" becomes a separator, which the ToolStripMenuItem checks below skip.
       .Items.Add("-")
       .Items.Add(GetWord("free_key"))
@@ -133,20 +133,19 @@ Partial Public Class Main
     For Each i As Object In cmsLangs.Items
       If TypeOf i Is ToolStripMenuItem Then
         Dim tsmi As ToolStripMenuItem = CType(i, ToolStripMenuItem)
-        ' Items are matched by their fixed display text. Renaming an entry above means changing it
-        ' here too.
-        If (My.Settings.lang = "en" AndAlso tsmi.Text = "English") _
-          OrElse (My.Settings.lang = "it" AndAlso tsmi.Text = "Italiano") _
-          OrElse (My.Settings.lang = "sl" AndAlso tsmi.Text = "Slovenščina") _
-          OrElse (My.Settings.lang = "fr" AndAlso tsmi.Text = "Français") _
-          OrElse (My.Settings.lang = "es_co" AndAlso tsmi.Text = "Español (Colombia)") _
-          OrElse (My.Settings.lang = "ru" AndAlso tsmi.Text = "Русский") _
-          OrElse (My.Settings.lang = "nl" AndAlso tsmi.Text = "Nederlands") _
-          OrElse (My.Settings.lang = "de" AndAlso tsmi.Text = "Deutsch") _
-          OrElse (My.Settings.lang = "pl" AndAlso tsmi.Text = "Polski") _
-          OrElse (My.Settings.lang = "pt_br" AndAlso tsmi.Text = "Português (Brasil)") _
-          OrElse (My.Settings.lang = "sc" AndAlso tsmi.Text = "简体中文") _
-          OrElse (My.Settings.lang = "tc" AndAlso tsmi.Text = "繁體中文") Then
+        ' Items are matched by their display text, the same constants as above.
+        If (My.Settings.lang = "en" AndAlso tsmi.Text = EN) _
+          OrElse (My.Settings.lang = "it" AndAlso tsmi.Text = IT) _
+          OrElse (My.Settings.lang = "sl" AndAlso tsmi.Text = SL) _
+          OrElse (My.Settings.lang = "fr" AndAlso tsmi.Text = FR) _
+          OrElse (My.Settings.lang = "es_co" AndAlso tsmi.Text = ES_CO) _
+          OrElse (My.Settings.lang = "ru" AndAlso tsmi.Text = RU) _
+          OrElse (My.Settings.lang = "nl" AndAlso tsmi.Text = NL) _
+          OrElse (My.Settings.lang = "de" AndAlso tsmi.Text = DE) _
+          OrElse (My.Settings.lang = "pl" AndAlso tsmi.Text = PL) _
+          OrElse (My.Settings.lang = "pt_br" AndAlso tsmi.Text = PT_BR) _
+          OrElse (My.Settings.lang = "sc" AndAlso tsmi.Text = SC) _
+          OrElse (My.Settings.lang = "tc" AndAlso tsmi.Text = TC) Then
           tsmi.Checked = True
           chk = True
           Exit For
@@ -159,7 +158,7 @@ Partial Public Class Main
       For Each i As Object In cmsLangs.Items
         If TypeOf i Is ToolStripMenuItem Then
           Dim tsmi As ToolStripMenuItem = CType(i, ToolStripMenuItem)
-          If tsmi.Text = "English" Then
+          If tsmi.Text = EN Then
             tsmi.Checked = True
             Exit For
           End If
@@ -502,12 +501,12 @@ Partial Public Class Main
     Else
       lHideShow.Image = My.Resources.shrink16
       ' When the buttons are shown, the panel stops 9 pixels above lReset.
-      pDrives.Height = lReset.Top - 9 - pDrives.Top
+      pDrives.Height = lReset.Top - BS - pDrives.Top
       tt.SetToolTip(lHideShow, GetWord("hide_buttons"))
     End If
     ' The list and its border follow the panel height, with a 9-pixel bottom margin.
-    lbFF.Height = pDrives.Height - lbFF.Top - 9
-    lBorder.Height = pDrives.Height - lBorder.Top - 9
+    lbFF.Height = pDrives.Height - lbFF.Top - BS
+    lBorder.Height = pDrives.Height - lBorder.Top - BS
   End Sub
 #End Region
 

@@ -12,9 +12,8 @@ Partial Public Class Main
         ' A Tag of "F" or "P" counts as a search still running. Any other value closes without
         ' asking.
         If Utility.General.InStrings(lFind.Tag.ToString(), "F", "P") Then
-            ' Question (32) plus AbortRetryIgnore (2) plus OkCancel (1) gives 35, which shows Yes,
-            ' No and Cancel buttons with a question icon. Only Yes lets the window close.
-            If MsgBox(GetWord("finding2"), MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel) = MsgBoxResult.Yes Then
+            ' Only Yes lets the window close.
+            If MsgBox(GetWord("finding2"), MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
                 ' The search state is set to "S" before the close goes ahead, while the close
                 ' itself is not cancelled.
                 lFind.Tag = "S"

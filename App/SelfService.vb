@@ -23,7 +23,7 @@ Module SelfService
 
                 ' Any reply other than this exact string counts as a newer version; no numeric
                 ' ordering is applied.
-                If lVer <> "17.2" Then
+                If lVer <> MAIN_VER Then
 
                     If MsgBox(GetWord("new_ver_found"), MsgBoxStyle.Question Or MsgBoxStyle.OkCancel Or MsgBoxStyle.MsgBoxSetForeground) = MsgBoxResult.Ok Then
 
