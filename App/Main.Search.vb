@@ -8,10 +8,7 @@ Partial Public Class Main
 
         ' Only when the start path does not end in "Debug" are errors skipped; in a Debug folder
         ' they still surface.
-        If startPath Like "*Debug" Then
-        Else
-            On Error Resume Next
-        End If
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
 
         ' The tag drives the button: "F" means a scan is running and the button offers pause, "P"
@@ -411,9 +408,6 @@ next1:
                 With Result
 
                     Dim word1, word2, word3 As String
-                    word1 = String.Empty
-                    word2 = word1
-                    word3 = word1
                     If scannedFiles = 1 Then
                         word1 = GetWord("file1")
                     Else
@@ -470,10 +464,7 @@ next1:
 
     Private Sub RestoreMainUI()
 
-        If startPath Like "*Debug" Then
-        Else
-            On Error Resume Next
-        End If
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
         lVirtual.Image = My.Resources.find128
         tt.SetToolTip(lVirtual, GetWord("find_tip4"))
@@ -489,10 +480,7 @@ next1:
     Private Sub Resources_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbAll.CheckedChanged, rbExcept.CheckedChanged, rbSpecify.CheckedChanged
         '---select target location
 
-        If startPath Like "*Debug" Then
-        Else
-            On Error Resume Next
-        End If
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
 
         'clear radio button selected effect
@@ -520,10 +508,7 @@ next1:
     Private Sub cmsLangs_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsLangs.ItemClicked
         '---change language
 
-        If startPath Like "*Debug" Then
-        Else
-            On Error Resume Next
-        End If
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
 
         ' Kept so that the language file is reloaded only when the choice really changes.
