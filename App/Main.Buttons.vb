@@ -102,7 +102,7 @@ Partial Public Class Main
         End Select
     End Sub
 
-    Private Sub cmsHelp_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles cmsMore.ItemClicked
+    Private Sub cmsMore_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles cmsMore.ItemClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
         cmsMore.Visible = False
         Select Case e.ClickedItem.Name

@@ -98,7 +98,7 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
 
 
-        Dim bl As Boolean
+        Dim added As Boolean
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
@@ -122,7 +122,7 @@ Partial Public Class Main
 
                 lbFF.Items.Add(strFile)
 
-                bl = True
+                added = True
 
 SkipItem:
 
@@ -132,7 +132,7 @@ SkipItem:
 
         ' The search switches to the dropped folders only if at least one new path was added; a
         ' drop of only duplicates leaves the selection unchanged.
-        If bl = True Then
+        If added = True Then
 
             rbFF.Checked = True
 

@@ -145,10 +145,10 @@ Partial Public Class Main
                         ' Files are tested before folders; an entry that is neither is skipped
                         ' without a message.
                         If FileIO.FileSystem.FileExists(f.ToString) Then
-                            Dim temp As String = New FileInfo(f.ToString).DirectoryName
+                            Dim parentDir As String = New FileInfo(f.ToString).DirectoryName
                             ' Locations are lower-cased so that the same folder in different
                             ' casing is kept once.
-                            If Not scanLocations.Contains(temp.ToLower) Then scanLocations.Add(temp.ToLower)
+                            If Not scanLocations.Contains(parentDir.ToLower) Then scanLocations.Add(parentDir.ToLower)
                         ElseIf FileIO.FileSystem.DirectoryExists(f.ToString) Then
                             If Not scanLocations.Contains(f.ToString.ToLower) Then scanLocations.Add(f.ToString.ToLower)
                             'count folders here
@@ -197,20 +197,20 @@ Partial Public Class Main
                                 '---all but
 
                                 If cbSystem.Checked Then
-                                    If d.Name.ToLower.Substring(0, 2) = sysDrive.ToLower.Substring(0, 2) Then GoTo next1
+                                    If d.Name.ToLower.Substring(0, 2) = sysDrive.ToLower.Substring(0, 2) Then GoTo NextDrive
                                 End If
                                 If cbCD.Checked Then
-                                    If d.DriveType = DriveType.CDRom Then GoTo next1
+                                    If d.DriveType = DriveType.CDRom Then GoTo NextDrive
                                 End If
                                 If cbNetwork.Checked Then
-                                    If d.DriveType = DriveType.Network Then GoTo next1
+                                    If d.DriveType = DriveType.Network Then GoTo NextDrive
                                 End If
                                 scannedSize += (d.TotalSize - d.TotalFreeSpace)
                                 ScanFiles(d.Name, True)
                             End If
                         End If
 ' Excluded drives jump here, skipping both their size and their scan.
-next1:
+NextDrive:
                     Next
 
                 End If
@@ -264,7 +264,7 @@ next1:
                 lProgText.Width = (pProgress.Width / 4 * 3.5)
 
                 Dim dupBG As Boolean = False
-                Dim drgf As List(Of String) = New List(Of String)           'by default, unckecked files
+                Dim keptPaths As List(Of String) = New List(Of String)           'by default, unchecked files
                 Dim lvi As ListViewItem
                 Dim myFile As IWshRuntimeLibrary.File
                 Dim filesize As Long
@@ -275,8 +275,8 @@ next1:
                     '---dup: changing forecolor at each and every group of same-size files
 
                     Dim tmpCDate As DateTime = Nothing              'none of below can be null for comparison
-                    Dim tmpLen As Integer = 0
-                    Dim tmpLen2 As Integer = 0
+                    Dim tmpPathLen As Integer = 0
+                    Dim tmpNameLen As Integer = 0
                     Dim tmpPath As String = String.Empty            'default value of below
                     For Each p As String In i.Value
                         '---duplicated Titles
@@ -290,53 +290,53 @@ next1:
                         If My.Settings.smart Then
                             '---smart select duplicates
 
-                            If tmpLen = 0 Then
+                            If tmpPathLen = 0 Then
                                 '---1st round
 
                                 tmpCDate = myFile.DateCreated
-                                tmpLen = myFile.ParentFolder.Path.Length
-                                tmpLen2 = myFile.Name.Length
+                                tmpPathLen = myFile.ParentFolder.Path.Length
+                                tmpNameLen = myFile.Name.Length
                                 tmpPath = p
                             ElseIf Date.Compare(myFile.DateCreated, tmpCDate) > 0 Then  'ie later than current
                                 If My.Settings.created = "L" Then   'select later
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
                             ElseIf Date.Compare(myFile.DateCreated, tmpCDate) < 0 Then  'ie earlier than current
                                 If My.Settings.created = "E" Then   'select earlier
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
-                            ElseIf myFile.ParentFolder.Path.Length < tmpLen Then    'current path shorter
+                            ElseIf myFile.ParentFolder.Path.Length < tmpPathLen Then    'current path shorter
                                 If My.Settings.path = "S" Then      'select shorter
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
-                            ElseIf myFile.ParentFolder.Path.Length > tmpLen Then    'current path longer
+                            ElseIf myFile.ParentFolder.Path.Length > tmpPathLen Then    'current path longer
                                 If My.Settings.path = "L" Then      'select longer
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
-                            ElseIf myFile.Name.Length < tmpLen2 Then    'current name shorter
+                            ElseIf myFile.Name.Length < tmpNameLen Then    'current name shorter
                                 If My.Settings.name = "S" Then      'select shorter
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
-                            ElseIf myFile.Name.Length > tmpLen2 Then    'current name longer
+                            ElseIf myFile.Name.Length > tmpNameLen Then    'current name longer
                                 If My.Settings.name = "L" Then      'select longer
                                     tmpCDate = myFile.DateCreated
-                                    tmpLen = myFile.ParentFolder.Path.Length
-                                    tmpLen2 = myFile.Name.Length
+                                    tmpPathLen = myFile.ParentFolder.Path.Length
+                                    tmpNameLen = myFile.Name.Length
                                     tmpPath = p
                                 End If
                             End If
@@ -382,11 +382,11 @@ next1:
                     dupBG = Not dupBG
 
                     ' One remembered path per group is kept, the first file when no other won.
-                    If My.Settings.smart Then drgf.Add(tmpPath)
+                    If My.Settings.smart Then keptPaths.Add(tmpPath)
                 Next
 
                 If My.Settings.smart Then
-                    For Each p2 As String In drgf
+                    For Each p2 As String In keptPaths
                         ' The lookup uses the item Name, which holds the full path, so it must run
                         ' after all items exist.
                         Result.tlv.Items(p2).Checked = False
@@ -407,28 +407,28 @@ next1:
                 '---overview results---
                 With Result
 
-                    Dim word1, word2, word3 As String
+                    Dim fileWord, folderWord, groupWord As String
                     If scannedFiles = 1 Then
-                        word1 = GetWord("file1")
+                        fileWord = GetWord("file1")
                     Else
-                        word1 = GetWord("files")
+                        fileWord = GetWord("files")
                     End If
                     If scannedFolders = 1 Then
-                        word2 = GetWord("folder")
+                        folderWord = GetWord("folder")
                     Else
-                        word2 = GetWord("folders")
+                        folderWord = GetWord("folders")
                     End If
                     If finalResult.Count = 1 Then
-                        word3 = GetWord("group")
+                        groupWord = GetWord("group")
                     Else
-                        word3 = GetWord("groups")
+                        groupWord = GetWord("groups")
                     End If
 
-                    .lSScanned.Text = IntelligentSize(scannedSize) & ", " & Format(scannedFiles, "#,0") & " " & word1 & _
-                        ", " & Format(scannedFolders, "#,0") & " " & word2
+                    .lSScanned.Text = IntelligentSize(scannedSize) & ", " & Format(scannedFiles, "#,0") & " " & fileWord & _
+                        ", " & Format(scannedFolders, "#,0") & " " & folderWord
 
                     .lSFound.Text = IntelligentSize(dupSize) & ", " & Format(.tlv.Items.Count, "#,0") & " " & _
-                        GetWord("dup_aud") & ", " & Format(finalResult.Count, "#,0") & " " & word3
+                        GetWord("dup_aud") & ", " & Format(finalResult.Count, "#,0") & " " & groupWord
                     ' Adds the final running interval to the time banked at earlier pauses.
                     _seconds += Math.Abs(DateDiff(DateInterval.Second, _startTime, Now))
 

@@ -139,79 +139,79 @@ Module SelfService
 
             If Main.cbMP3.Checked Then
 
-                If ".mp3.mp2.mp1.mpa.mp3pro.".Contains(s) Then GoTo L1
+                If ".mp3.mp2.mp1.mpa.mp3pro.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbWMA.Checked Then
 
-                If ".wma.".Contains(s) Then GoTo L1
+                If ".wma.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbWAV.Checked Then
 
-                If ".wav.wave.".Contains(s) Then GoTo L1
+                If ".wav.wave.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbM4A.Checked Then
 
-                If ".m4a.".Contains(s) Then GoTo L1
+                If ".m4a.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbIFF.Checked Then
 
-                If ".iff.".Contains(s) Then GoTo L1
+                If ".iff.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbMOD.Checked Then
 
-                If ".mod.far.it.s3m.stm.mtm.umx.xm.".Contains(s) Then GoTo L1
+                If ".mod.far.it.s3m.stm.mtm.umx.xm.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbCDA.Checked Then
 
-                If ".cda.".Contains(s) Then GoTo L1
+                If ".cda.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbAPE.Checked Then
 
-                If ".ape.".Contains(s) Then GoTo L1
+                If ".ape.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbOGG.Checked Then
 
-                If ".ogg.".Contains(s) Then GoTo L1
+                If ".ogg.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbMIDI.Checked Then
 
-                If ".mid.midi.rmi.".Contains(s) Then GoTo L1
+                If ".mid.midi.rmi.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbAIFF.Checked Then
 
-                If ".aif.aiff.aifc.".Contains(s) Then GoTo L1
+                If ".aif.aiff.aifc.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbReal.Checked Then
 
-                If ".ra.ram.".Contains(s) Then GoTo L1
+                If ".ra.ram.".Contains(s) Then GoTo AddFile
 
             End If
 
             If Main.cbFLAC.Checked Then
 
-                If ".flac.fla.".Contains(s) Then GoTo L1
+                If ".flac.fla.".Contains(s) Then GoTo AddFile
 
             End If
 
@@ -246,7 +246,7 @@ Module SelfService
 
             End If
 
-L1:
+AddFile:
             ' Files are grouped by byte size, and only files within the same size group are later
             ' hashed against each other.
             If Not ScannedResult.ContainsKey(f.Length) Then
@@ -308,79 +308,79 @@ L1:
 
         If Main.cbMP3.Checked Then
 
-            If ".mp3.mp2.mp1.mpa.mp3pro.".Contains(s) Then GoTo L1
+            If ".mp3.mp2.mp1.mpa.mp3pro.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbWMA.Checked Then
 
-            If ".wma.".Contains(s) Then GoTo L1
+            If ".wma.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbWAV.Checked Then
 
-            If ".wav.wave.".Contains(s) Then GoTo L1
+            If ".wav.wave.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbM4A.Checked Then
 
-            If ".m4a.".Contains(s) Then GoTo L1
+            If ".m4a.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbIFF.Checked Then
 
-            If ".iff.".Contains(s) Then GoTo L1
+            If ".iff.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbMOD.Checked Then
 
-            If ".mod.far.it.s3m.stm.mtm.umx.xm.".Contains(s) Then GoTo L1
+            If ".mod.far.it.s3m.stm.mtm.umx.xm.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbCDA.Checked Then
 
-            If ".cda.".Contains(s) Then GoTo L1
+            If ".cda.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbAPE.Checked Then
 
-            If ".ape.".Contains(s) Then GoTo L1
+            If ".ape.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbOGG.Checked Then
 
-            If ".ogg.".Contains(s) Then GoTo L1
+            If ".ogg.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbMIDI.Checked Then
 
-            If ".mid.midi.rmi.".Contains(s) Then GoTo L1
+            If ".mid.midi.rmi.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbAIFF.Checked Then
 
-            If ".aif.aiff.aifc.".Contains(s) Then GoTo L1
+            If ".aif.aiff.aifc.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbReal.Checked Then
 
-            If ".ra.ram.".Contains(s) Then GoTo L1
+            If ".ra.ram.".Contains(s) Then GoTo AddFile
 
         End If
 
         If Main.cbFLAC.Checked Then
 
-            If ".flac.fla.".Contains(s) Then GoTo L1
+            If ".flac.fla.".Contains(s) Then GoTo AddFile
 
         End If
 
@@ -412,7 +412,7 @@ L1:
 
         End If
 
-L1:
+AddFile:
         If Not ScannedResult.ContainsKey(f.Length) Then
 
             ScannedResult.Add(f.Length, New List(Of String))
@@ -645,16 +645,16 @@ L1:
         defExcludes += System.Environment.GetEnvironmentVariable("WinDir")
         defExcludes += "|" & System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
 
-        Dim progressFilesX86 As String = String.Empty
-        progressFilesX86 = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
+        Dim programFilesX86 As String = String.Empty
+        programFilesX86 = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
 
         ' This variable exists only on 64-bit Windows, so its folder is added only when it is
         ' present.
-        If Not progressFilesX86 Is Nothing Then
+        If Not programFilesX86 Is Nothing Then
 
-            If progressFilesX86.Length > 0 Then
+            If programFilesX86.Length > 0 Then
 
-                defExcludes += "|" & progressFilesX86
+                defExcludes += "|" & programFilesX86
 
             End If
 
@@ -678,14 +678,14 @@ L1:
 
         allAudioExts = ""
 
-        Dim twoParts() As String = My.Settings.types.Split("|")
+        Dim entries() As String = My.Settings.types.Split("|")
 
-        For Each it As String In twoParts
+        For Each entry As String In entries
 
             ' Each entry of types is colon-separated, and its third field holds the extensions,
             ' e.g. "A:B:aac|C:D:ac3" gives ".aac.ac3.". An entry with fewer than three fields
             ' raises an error.
-            allAudioExts += "." & it.Split(":")(2)
+            allAudioExts += "." & entry.Split(":")(2)
 
         Next
 
