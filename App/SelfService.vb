@@ -645,8 +645,7 @@ AddFile:
         defExcludes += System.Environment.GetEnvironmentVariable("WinDir")
         defExcludes += "|" & System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
 
-        Dim programFilesX86 As String = String.Empty
-        programFilesX86 = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
+        Dim programFilesX86 As String = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
 
         ' This variable exists only on 64-bit Windows, so its folder is added only when it is
         ' present.
